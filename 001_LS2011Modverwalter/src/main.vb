@@ -1,6 +1,8 @@
 Public Class main
 
     Private Sub main_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' Application.Exit raises this event again; the closing is already under way then.
+        If e.CloseReason = CloseReason.ApplicationExitCall Then Exit Sub
         ' Application.Exit closes every remaining open form and ends the message loop.
         My.Forms.modverwalter_load.Close()
         Application.Exit()
@@ -77,6 +79,13 @@ Public Class main
     End Sub
 
 
+    ''' <summary>
+    ''' Deletes the "\file" folder into which the mod editor unpacks.
+    ''' </summary>
+    Sub DeleteFolder()
+        IO.Directory.Delete(Application.StartupPath & "\file", True)
+    End Sub
+
     Private Sub EigenschaftenToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles EigenschaftenToolStripMenuItem.Click
 
 
@@ -127,7 +136,7 @@ Public Class main
 
         For Each ls As ListViewItem In ListView2.Items
             ' Overwrite is on, so a confirmed duplicate is replaced.
-            IO.File.Copy(ls.Text, My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\My Games\FarmingSimulator2011\mods\" & ls.SubItems(1).Text, True)
+            IO.File.Copy(ls.Text, My.Settings.ls_path & "\" & ls.SubItems(1).Text, True)
 
         Next
 

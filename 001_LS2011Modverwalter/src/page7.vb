@@ -14,6 +14,9 @@ Public Class page7
 
     Dim finished As Boolean = False
 
+    ' The dialog that shows this page, for the worker thread, where My.Forms.backup_assistant is a new form.
+    Dim assistant As backup_assistant
+
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         ' Cycles three dots, none, one, two; any other text stays unchanged.
         If Label1.Text = "Bitte warten Sie einen moment ..." Then
@@ -48,16 +51,16 @@ Public Class page7
         If Not Directory.Exists(Application.StartupPath & "\backup\einzeln") Then Directory.CreateDirectory(Application.StartupPath & "\backup\einzeln")
 
         ' Set Max Progress
-        ProgressBarMaxValue = My.Forms.backup_assistant.Backup_List.Items.Count
+        ProgressBarMaxValue = assistant.Backup_List.Items.Count
 
         ' Compress Files
-        For Each item As ListViewItem In My.Forms.backup_assistant.Backup_List.Items
-            CompressData(New FileInfo(My.Settings.ls_path & "\" & item.Text), Application.StartupPath & "\backup\einzeln\backup_.zip", 9)
+        For Each item As ListViewItem In assistant.Backup_List.Items
+            CompressData(New FileInfo(My.Settings.ls_path & "\" & item.Text), Application.StartupPath & "\backup\einzeln\backup_" & DateTime.Now.ToFileTime & ".zip", 9)
             ProgressBarValue += 1
         Next
 
         finished = True
-        My.Forms.backup_assistant.PageVor()
+        assistant.PageVor()
 
     End Sub
 
@@ -81,10 +84,10 @@ Public Class page7
         ' Display backup file
         filenameForLabel = sourceFile.Name
 
-        objZipEntry = New ZipEntry(sourceFile.ToString())
+        objZipEntry = New ZipEntry(sourceFile.Name)
         strmZipOutputStream.PutNextEntry(objZipEntry)
 
-        strmFile = File.OpenRead(My.Settings.ls_path & "\" & sourceFile.ToString)
+        strmFile = File.OpenRead(My.Settings.ls_path & "\" & sourceFile.Name)
         StreamUtils.Copy(strmFile, strmZipOutputStream, buffer)
 
         strmZipOutputStream.CloseEntry()
@@ -115,6 +118,7 @@ Public Class page7
 
     Private Sub page7_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
+        assistant = My.Forms.backup_assistant
         My.Forms.backup_assistant.button_resize()
         ' The wizard buttons stay hidden while the page works.
         My.Forms.backup_assistant.Buttons_NotVisible = True
