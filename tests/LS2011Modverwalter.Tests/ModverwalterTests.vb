@@ -334,7 +334,8 @@ Public Class ModverwalterTests
                                  texte = f.Label1.Text & "|" & f.Label2.Text
                                  f.Button1.PerformClick()
                              End Sub))
-        Assert.Matches("^LS2011Modverwalter.Tests\|Version \d+\.\d+\.\d+\.\d+$", texte)
+        Dim info As Microsoft.VisualBasic.ApplicationServices.AssemblyInfo = LS_2011_Modverwalter.My.MyProject.Application.Info
+        Assert.Equal(info.Title & "|Version " & info.Version.ToString, texte)
     End Sub
 
     <Fact>

@@ -113,12 +113,12 @@ Module Ui
         End With
     End Sub
 
-    ''' <summary>Pumps the UI thread's messages until the condition holds; fails after 20 s.</summary>
+    ''' <summary>Waits, on the UI thread pumping its messages, until the condition holds; fails after 20 s.</summary>
     Sub Warte(ByVal bedingung As Func(Of Boolean))
         Dim bis As Date = Date.Now.AddSeconds(20)
         Do Until bedingung()
             Assert.True(Date.Now < bis, "Die Bedingung tritt nicht ein.")
-            Application.DoEvents()
+            If Thread.CurrentThread Is uiThread Then Application.DoEvents()
             Thread.Sleep(50)
         Loop
     End Sub

@@ -83,14 +83,6 @@ Public Class UpdaterTests
             End Function).Select(Function(pid) CInt(pid)).ToArray()
     End Function
 
-    Shared Sub Warte(ByVal bedingung As Func(Of Boolean))
-        Dim bis As Date = Date.Now.AddSeconds(20)
-        Do Until bedingung()
-            Assert.True(Date.Now < bis, "Die Bedingung tritt nicht ein.")
-            Threading.Thread.Sleep(100)
-        Loop
-    End Sub
-
     <Fact>
     Sub Pruefen_WithoutAVersionEnds()
         Assert.True(StarteUpdater("").WaitForExit(20000))
