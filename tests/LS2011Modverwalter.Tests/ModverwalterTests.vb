@@ -38,6 +38,11 @@ Public Class ModverwalterTests
         Return m.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).OrderBy(Function(t) t).ToArray()
     End Function
 
+    ''' <summary>The list's row of that file name.</summary>
+    Shared Function Eintrag(ByVal liste As ListView, ByVal name As String) As ListViewItem
+        Return liste.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = name)
+    End Function
+
     Function Dateien(ByVal ordner As String) As String()
         Return Directory.GetFiles(ordner).Select(Function(d) Path.GetFileName(d)).OrderBy(Function(t) t).ToArray()
     End Function
@@ -121,7 +126,7 @@ Public Class ModverwalterTests
                    Assert.False(m.LöschenToolStripMenuItem1.Enabled)
                    Assert.False(m.ModBearbeitenToolStripMenuItem.Enabled)
                    Assert.True(m.AlleModsLöschenToolStripMenuItem1.Enabled)
-                   Dim pflug As ListViewItem = m.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "pflug.zip")
+                   Dim pflug As ListViewItem = Eintrag(m.ListView1, "pflug.zip")
                    pflug.Selected = True
                    pflug.Selected = False
                    Assert.False(m.LöschenToolStripMenuItem.Enabled)
@@ -130,9 +135,9 @@ Public Class ModverwalterTests
                    m.BearbeitenToolStripMenuItem.PerformClick()
                    Assert.True(m.LöschenToolStripMenuItem1.Enabled)
                    m.LöschenToolStripMenuItem1.PerformClick()
-                   m.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "traktor.zip").Selected = True
+                   Eintrag(m.ListView1, "traktor.zip").Selected = True
                    m.LöschenToolStripMenuItem.PerformClick()
-                   m.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "traktor.zip").Selected = True
+                   Eintrag(m.ListView1, "traktor.zip").Selected = True
                    m.LöschenToolStripMenuItem.PerformClick()
                    Assert.Equal({"anhaenger.zip"}, Liste(m))
                End Sub, Box("Yes"), Box("No"), Box("Yes"))
@@ -157,7 +162,7 @@ Public Class ModverwalterTests
                    Assert.Equal(0, m.ListView1.CheckedItems.Count)
                    Assert.Equal("", m.ComboBox1.Text)
 
-                   m.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "traktor.zip").Checked = True
+                   Eintrag(m.ListView1, "traktor.zip").Checked = True
                    m.ComboBox1.Text = "Löschen"
                    m.Button1.PerformClick()
                    Assert.Equal({"anhaenger.zip", "pflug.zip"}, Liste(m))
@@ -185,7 +190,7 @@ Public Class ModverwalterTests
         Dim gezeigt As String = Nothing
         Ablauf(Sub()
                    Dim m As main = Starte()
-                   m.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "pflug.zip").Selected = True
+                   Eintrag(m.ListView1, "pflug.zip").Selected = True
                    m.ModBearbeitenToolStripMenuItem.PerformClick()
                End Sub,
                Bei(Of modverwaltung_mod_edit)(Sub(f)
@@ -206,10 +211,10 @@ Public Class ModverwalterTests
         Zip(Path.Combine(mods, "traktor.zip"), "readme.txt", "kein Mod")
         Ablauf(Sub()
                    Dim m As main = Starte()
-                   m.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "pflug.zip").Selected = True
+                   Eintrag(m.ListView1, "pflug.zip").Selected = True
                    m.EigenschaftenToolStripMenuItem.PerformClick()
                    m.ListView1.SelectedItems.Clear()
-                   m.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "traktor.zip").Selected = True
+                   Eintrag(m.ListView1, "traktor.zip").Selected = True
                    m.EigenschaftenToolStripMenuItem.PerformClick()
                End Sub,
                Bei(Of modverwaltung_mod_edit)(Sub(f)
@@ -232,8 +237,8 @@ Public Class ModverwalterTests
                Bei(Of backup_assistant)(Sub(f) f.Button1.PerformClick()),
                Box("OK"),
                Bei(Of backup_assistant)(Sub(f)
-                                             f.Backup_List.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "pflug.zip").Checked = True
-                                             f.Backup_List.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "traktor.zip").Checked = True
+                                             Eintrag(f.Backup_List, "pflug.zip").Checked = True
+                                             Eintrag(f.Backup_List, "traktor.zip").Checked = True
                                              f.Button1.PerformClick()
                                          End Sub))
         Dim gesichert As String() = Directory.GetFiles(einzeln).Select(Function(a) Eintraege(a).Keys.Single()).OrderBy(Function(t) t).ToArray()

@@ -32,8 +32,8 @@ Public Class UpdaterTests
         Dim port As Integer = CType(listener.LocalEndpoint, IPEndPoint).Port
         listener.Stop()
         proxy = "http://127.0.0.1:" & port
-        Starte(Path.Combine(bin, "UpdateServer.exe"), port & " """ & server & """")
-        Threading.Thread.Sleep(1000)
+        ' The stand-in says its first line once it listens.
+        Starte(Path.Combine(bin, "UpdateServer.exe"), port & " """ & server & """").StandardOutput.ReadLine()
     End Sub
 
     ''' <summary>Serves an update of the given version: the mod manager's files and neu.txt.</summary>
@@ -50,7 +50,7 @@ Public Class UpdaterTests
     End Sub
 
     Function Starte(ByVal exe As String, ByVal argumente As String) As Process
-        Dim info As New ProcessStartInfo("mono", """" & exe & """ " & argumente) With {.UseShellExecute = False, .WorkingDirectory = Path.GetDirectoryName(exe)}
+        Dim info As New ProcessStartInfo("mono", """" & exe & """ " & argumente) With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = Path.GetDirectoryName(exe)}
         info.EnvironmentVariables("http_proxy") = proxy
         info.EnvironmentVariables("MONO_IOMAP") = "all"
         Dim prozess As Process = Process.Start(info)
