@@ -43,8 +43,12 @@ Module UpdateServer
                 status = "200 OK"
             End If
             Dim header As Byte() = Encoding.ASCII.GetBytes("HTTP/1.1 " & status & vbCrLf & "Content-Length: " & body.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
-            stream.Write(header, 0, header.Length)
-            stream.Write(body, 0, body.Length)
+            Try
+                stream.Write(header, 0, header.Length)
+                stream.Write(body, 0, body.Length)
+            Catch ex As IOException
+                Console.WriteLine("Client hung up: " & ex.Message)
+            End Try
         End Using
     End Sub
 End Module
