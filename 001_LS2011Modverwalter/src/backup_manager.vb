@@ -62,9 +62,9 @@ Public Class backup_manager
                     Return CStr(FileSize) & " Bytes"
                 Case 1024 To 1048575
                     Return Format(FileSize / 1024, "###0.00") & " KB"
-                Case 1048576 To 1043741823
+                Case 1048576 To 1073741823
                     Return Format(FileSize / 1048576.0, "###0.00") & " MB"
-                Case Is > 1043741824
+                Case Is > 1073741823
                     Return Format(FileSize / 1073741824.0, "###0.00") & " GB"
             End Select
 
@@ -76,7 +76,7 @@ Public Class backup_manager
     End Function
 
     Private Sub LöschenToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles LöschenToolStripMenuItem.Click
-        If MsgBox("Wollen Sie das ausgewählte Backup wirklich löschen?", 32 & 4) = MsgBoxResult.Yes Then
+        If MsgBox("Wollen Sie das ausgewählte Backup wirklich löschen?", 32 + 4) = MsgBoxResult.Yes Then
             ' Every selected row is deleted, and the list is then rebuilt from the folder.
             For Each itm As ListViewItem In ListView1.Items
                 If itm.Selected = True Then
@@ -91,7 +91,7 @@ Public Class backup_manager
     End Sub
 
     Private Sub WiederherstellenToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles WiederherstellenToolStripMenuItem.Click
-        If MsgBox("Wollen Sie wirklich ihre Mods wiederherstellten?" & vbNewLine & vbNewLine & "Info: Bereits vorhandene Dateien werden gelöscht und überschrieben!", 32 & 4) = MsgBoxResult.Yes Then
+        If MsgBox("Wollen Sie wirklich ihre Mods wiederherstellten?" & vbNewLine & vbNewLine & "Info: Bereits vorhandene Dateien werden gelöscht und überschrieben!", 32 + 4) = MsgBoxResult.Yes Then
             For Each itm As ListViewItem In ListView1.Items
                 If itm.Selected = True Then
                     ' löschen

@@ -31,7 +31,7 @@ Public Class loading
         finish = False
 
         Dim buffer As Byte()
-        Dim strmZipOutputStream As FileStream
+        Dim strmZipOutputStream As FileStream = Nothing
 
         Dim zipInStream As ZipInputStream = New ZipInputStream(File.OpenRead(archiv))
 
@@ -55,7 +55,8 @@ Public Class loading
                 strmZipOutputStream.Close()
             End If
         Loop While Not (entry Is Nothing)
-        strmZipOutputStream.Close()
+        ' Nothing when the archive had no entry to write.
+        If strmZipOutputStream IsNot Nothing Then strmZipOutputStream.Close()
         zipInStream.Close()
         MsgBox("Alle Mods wurden erfolgreich wiederhergestellt.", MsgBoxStyle.Information)
 

@@ -89,6 +89,7 @@ Public Class page7
 
         strmFile = File.OpenRead(My.Settings.ls_path & "\" & sourceFile.Name)
         StreamUtils.Copy(strmFile, strmZipOutputStream, buffer)
+        strmFile.Close()
 
         strmZipOutputStream.CloseEntry()
         strmZipOutputStream.Close()

@@ -78,7 +78,9 @@ Public Class updater_load
                         If .AttributeCount > 0 Then
                             While .MoveToNextAttribute()
                                 If .Name = "version" Then
-                                    Return .Value
+                                    Reader = .Value
+                                    .Close()
+                                    Return Reader
                                 End If
                             End While
                         End If

@@ -67,7 +67,9 @@ Public Class updater_main
                         If .AttributeCount > 0 Then
                             While .MoveToNextAttribute()
                                 If .Name = "filename" Then
-                                    Return .Value
+                                    Reader = .Value
+                                    .Close()
+                                    Return Reader
                                 End If
                             End While
                         End If
@@ -116,20 +118,18 @@ Public Class updater_main
         WebClient1.DownloadFileAsync(New Uri("http://www.modupdates.example/LS%202011%20Modverwalter/Updater/" + filename), Application.StartupPath + "\" + filename)
     End Sub
     Sub progressbar_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles progressbar.Tick
-        Dim Down As Boolean = False
-        Do
-            System.Threading.Thread.Sleep(100)
-            If ProgressBar1.Value = 100 Then
-                Down = True
-            ElseIf ProgressBar1.Value = 0 Then
-                Down = False
-            End If
-            If Down = False Then
-                ProgressBar1.Increment(5)
-            ElseIf Down = True Then
-                ProgressBar1.Increment(-5)
-            End If
-        Loop
+        ' One step each tick, so that the UI thread stays free; the direction is kept between ticks.
+        Static Down As Boolean = False
+        If ProgressBar1.Value = 100 Then
+            Down = True
+        ElseIf ProgressBar1.Value = 0 Then
+            Down = False
+        End If
+        If Down = False Then
+            ProgressBar1.Increment(5)
+        ElseIf Down = True Then
+            ProgressBar1.Increment(-5)
+        End If
 
 
     End Sub

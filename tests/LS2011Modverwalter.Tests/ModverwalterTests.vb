@@ -244,7 +244,17 @@ Public Class ModverwalterTests
         Dim gesichert As String() = Directory.GetFiles(einzeln).Select(Function(a) Eintraege(a).Keys.Single()).OrderBy(Function(t) t).ToArray()
         Assert.Equal({"pflug.zip", "traktor.zip"}, gesichert)
         Assert.All(Directory.GetFiles(einzeln), Sub(a) Assert.Matches("^backup_\d+\.zip$", Path.GetFileName(a)))
+        ' The backup has closed the mods that it read.
+        File.Open(Path.Combine(mods, "pflug.zip"), FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close()
     End Sub
+
+    ''' <summary>In the Backup Manager, selects the first row and clicks Wiederherstellen.</summary>
+    Friend Shared Function WiederherstellenDerErstenZeile() As Schritt
+        Return Bei(Of backup_manager)(Sub(f)
+                                          f.ListView1.Items(0).Selected = True
+                                          f.WiederherstellenToolStripMenuItem.PerformClick()
+                                      End Sub)
+    End Function
 
     <Fact>
     Sub BackupManager_ListsDeletesAndRestoresBackups()
@@ -278,15 +288,9 @@ Public Class ModverwalterTests
                                           f.LöschenToolStripMenuItem.PerformClick()
                                       End Sub),
                Box("Yes"),
-               Bei(Of backup_manager)(Sub(f)
-                                          f.ListView1.Items(0).Selected = True
-                                          f.WiederherstellenToolStripMenuItem.PerformClick()
-                                      End Sub),
+               WiederherstellenDerErstenZeile(),
                Box("No"),
-               Bei(Of backup_manager)(Sub(f)
-                                          f.ListView1.Items(0).Selected = True
-                                          f.WiederherstellenToolStripMenuItem.PerformClick()
-                                      End Sub),
+               WiederherstellenDerErstenZeile(),
                Box("Yes"), Box("OK"),
                Bei(Of backup_manager)(Sub(f) f.Close()))
         Assert.Equal({"Komplett|" & zeit.AddDays(-1).ToString.Replace(" ", " \ ") & "|2,00 KB",
@@ -296,6 +300,19 @@ Public Class ModverwalterTests
         Assert.Equal({"egge.zip", "maehdrescher.zip"}, Dateien(mods))
         Assert.Equal({"egge.zip", "maehdrescher.zip"}, nachher)
         Assert.Equal("<i3D/>", Eintraege(Path.Combine(mods, "egge.zip"))("modell.i3d"))
+    End Sub
+
+    <Fact>
+    Sub BackupManager_RestoringAnEmptyBackupEmptiesTheModsFolder()
+        Dim full As String = Application.StartupPath & "/backup/full"
+        If Directory.Exists(full) Then Directory.Delete(full, True)
+        Directory.CreateDirectory(full)
+        Zip(Path.Combine(full, "backup_" & Date.Now.ToFileTime() & ".zip"))
+        Ablauf(Sub() Starte().BackupManagerToolStripMenuItem.PerformClick(),
+               WiederherstellenDerErstenZeile(),
+               Box("Yes"), Box("OK"),
+               Bei(Of backup_manager)(Sub(f) f.Close()))
+        Assert.Empty(Dateien(mods))
     End Sub
 
     <Fact>
