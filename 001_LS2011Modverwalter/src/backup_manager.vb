@@ -76,7 +76,7 @@ Public Class backup_manager
     End Function
 
     Private Sub LöschenToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles LöschenToolStripMenuItem.Click
-        If MsgBox("Wollen Sie das ausgewählte Backup wirklich löschen?", 32 + 4) = MsgBoxResult.Yes Then
+        If MsgBox("Wollen Sie das ausgewählte Backup wirklich löschen?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             ' Every selected row is deleted, and the list is then rebuilt from the folder.
             For Each itm As ListViewItem In ListView1.Items
                 If itm.Selected = True Then
@@ -91,7 +91,7 @@ Public Class backup_manager
     End Sub
 
     Private Sub WiederherstellenToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles WiederherstellenToolStripMenuItem.Click
-        If MsgBox("Wollen Sie wirklich ihre Mods wiederherstellten?" & vbNewLine & vbNewLine & "Info: Bereits vorhandene Dateien werden gelöscht und überschrieben!", 32 + 4) = MsgBoxResult.Yes Then
+        If MsgBox("Wollen Sie wirklich ihre Mods wiederherstellten?" & vbNewLine & vbNewLine & "Info: Bereits vorhandene Dateien werden gelöscht und überschrieben!", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             For Each itm As ListViewItem In ListView1.Items
                 If itm.Selected = True Then
                     ' löschen

@@ -11,7 +11,7 @@ Public Class main
 
     Private Sub LöschenToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LöschenToolStripMenuItem.Click
 
-        If MsgBox("Wollen Sie wirklichen den ausgewählten Mod löschen?", 32 + 4) = MsgBoxResult.Yes Then
+        If MsgBox("Wollen Sie wirklichen den ausgewählten Mod löschen?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             For Each ls As ListViewItem In ListView1.SelectedItems
 
                 If ls.Selected = True Then
@@ -124,7 +124,7 @@ Public Class main
 
             ' A declined duplicate is never queued, so it is neither copied nor overwritten.
             If IO.File.Exists(My.Settings.ls_path & "\" & fi.Name) = True Then
-                If MsgBox("Der Mod " & fi.Name & " ist bereits vorhanden. Wollen Sie diesen Mod überschreiben?", 32 + 4) = MsgBoxResult.Yes Then
+                If MsgBox("Der Mod " & fi.Name & " ist bereits vorhanden. Wollen Sie diesen Mod überschreiben?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     ListView2.Items.Add(fi.FullName).SubItems.Add(fi.Name)
                 End If
             Else
@@ -142,7 +142,7 @@ Public Class main
     End Sub
 
     Private Sub LöschenToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LöschenToolStripMenuItem1.Click
-        If MsgBox("Wollen Sie wirklichen den ausgewählten Mod löschen?", 32 + 4) = MsgBoxResult.Yes Then
+        If MsgBox("Wollen Sie wirklichen den ausgewählten Mod löschen?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             For Each ls As ListViewItem In ListView1.SelectedItems
 
                 If ls.Selected = True Then
@@ -163,7 +163,7 @@ Public Class main
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If ComboBox1.Text = "Löschen" Then
-            If MsgBox("Wollen Sie wirklich alle ausgewählten Mods löschen?", 32 + 4) = MsgBoxResult.Yes Then
+            If MsgBox("Wollen Sie wirklich alle ausgewählten Mods löschen?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 For Each ls As ListViewItem In ListView1.Items
 
                     If ls.Checked = True Then
@@ -198,7 +198,7 @@ Public Class main
     End Sub
 
     Private Sub AlleModsLöschenToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AlleModsLöschenToolStripMenuItem1.Click
-        If MsgBox("Wollen Sie wirklich alle ausgewählten Mods löschen?", 32 + 4) = MsgBoxResult.Yes Then
+        If MsgBox("Wollen Sie wirklich alle ausgewählten Mods löschen?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             ' Every listed file is deleted, checked or not.
             For Each ls As ListViewItem In ListView1.Items
                 IO.File.Delete(ls.Tag)
