@@ -66,9 +66,9 @@ Public Class loading
     Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
         ' The worker is started on the first tick only. Later ticks poll finish and copy
         ' labeltext, because controls are updated on the UI thread.
-        Dim compress As New System.Threading.Thread(AddressOf DecompressData)
+        Dim decompress As New System.Threading.Thread(AddressOf DecompressData)
         If started = False Then
-            compress.Start()
+            decompress.Start()
             started = True
         End If
 

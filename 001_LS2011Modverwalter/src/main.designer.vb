@@ -32,7 +32,7 @@ Partial Class main
         Me.LöschenToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
         Me.ModBearbeitenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator
-        Me.AlleModsLöschenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.AlleModsMarkierenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.AlleModsDemarkierenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripSeparator5 = New System.Windows.Forms.ToolStripSeparator
         Me.AlleModsLöschenToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
@@ -96,7 +96,7 @@ Partial Class main
         '
         'BearbeitenToolStripMenuItem
         '
-        Me.BearbeitenToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.LöschenToolStripMenuItem1, Me.ModBearbeitenToolStripMenuItem, Me.ToolStripSeparator4, Me.AlleModsLöschenToolStripMenuItem, Me.AlleModsDemarkierenToolStripMenuItem, Me.ToolStripSeparator5, Me.AlleModsLöschenToolStripMenuItem1})
+        Me.BearbeitenToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.LöschenToolStripMenuItem1, Me.ModBearbeitenToolStripMenuItem, Me.ToolStripSeparator4, Me.AlleModsMarkierenToolStripMenuItem, Me.AlleModsDemarkierenToolStripMenuItem, Me.ToolStripSeparator5, Me.AlleModsLöschenToolStripMenuItem1})
         Me.BearbeitenToolStripMenuItem.Name = "BearbeitenToolStripMenuItem"
         Me.BearbeitenToolStripMenuItem.Size = New System.Drawing.Size(75, 20)
         Me.BearbeitenToolStripMenuItem.Text = "Bearbeiten"
@@ -118,11 +118,11 @@ Partial Class main
         Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
         Me.ToolStripSeparator4.Size = New System.Drawing.Size(193, 6)
         '
-        'AlleModsLöschenToolStripMenuItem
+        'AlleModsMarkierenToolStripMenuItem
         '
-        Me.AlleModsLöschenToolStripMenuItem.Name = "AlleModsLöschenToolStripMenuItem"
-        Me.AlleModsLöschenToolStripMenuItem.Size = New System.Drawing.Size(196, 22)
-        Me.AlleModsLöschenToolStripMenuItem.Text = "Alle Mods markieren"
+        Me.AlleModsMarkierenToolStripMenuItem.Name = "AlleModsMarkierenToolStripMenuItem"
+        Me.AlleModsMarkierenToolStripMenuItem.Size = New System.Drawing.Size(196, 22)
+        Me.AlleModsMarkierenToolStripMenuItem.Text = "Alle Mods markieren"
         '
         'AlleModsDemarkierenToolStripMenuItem
         '
@@ -350,7 +350,7 @@ Partial Class main
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents AlleModsLöschenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AlleModsMarkierenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents AlleModsLöschenToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AlleModsDemarkierenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

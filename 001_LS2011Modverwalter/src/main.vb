@@ -183,9 +183,7 @@ Public Class main
         ComboBox1.Text = ""
     End Sub
 
-    Private Sub AlleModsLöschenToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AlleModsLöschenToolStripMenuItem.Click
-        ' Despite the handler name this only checks every item; the menu text reads "Alle Mods
-        ' markieren".
+    Private Sub AlleModsMarkierenToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AlleModsMarkierenToolStripMenuItem.Click
         For Each ls As ListViewItem In ListView1.Items
             ls.Checked = True
         Next

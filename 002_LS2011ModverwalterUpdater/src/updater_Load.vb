@@ -7,10 +7,10 @@ Public Class updater_load
     Dim fileVersion As String
     Dim downloadstarted As Boolean = False
     Public originalpath As String
-    Private WithEvents sm As New WebClient
+    Private WithEvents WebClient1 As New WebClient
 
 #Region "Load"
-    Private Sub modverwalter_load_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub updater_load_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Button1.Enabled = False
         If File.Exists(Application.StartupPath & "\Informations.xml") Then
             File.Delete(Application.StartupPath & "\Informations.xml")
@@ -43,7 +43,7 @@ Public Class updater_load
             Exit Sub
             Else
                 downloadstarted = True
-                sm.DownloadFileAsync(New System.Uri("http://updates.example/LS%202011%20Modverwalter/Informations.xml"), Application.StartupPath & "\Informations.xml")
+                WebClient1.DownloadFileAsync(New System.Uri("http://updates.example/LS%202011%20Modverwalter/Informations.xml"), Application.StartupPath & "\Informations.xml")
             End If
         Else
             If fileVersion > aktuellVersion Then
@@ -118,7 +118,7 @@ Public Class updater_load
 #End Region
 
 #Region "Download Completed"
-    Private Sub sm_DownloadFileCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles sm.DownloadFileCompleted
+    Private Sub WebClient1_DownloadFileCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles WebClient1.DownloadFileCompleted
         fileVersion = Reader()
     End Sub
 #End Region

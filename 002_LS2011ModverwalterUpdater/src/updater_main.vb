@@ -7,7 +7,7 @@ Imports System.Xml
 Public Class updater_main
     Private WithEvents WebClient1 As New WebClient
     Dim sw As New Stopwatch
-    Dim zm As Integer = 0
+    Dim lastBytesReceived As Integer = 0
     Dim filename As String
     Dim seconds As Integer = 0
     Dim minits As Integer = 0
@@ -86,9 +86,9 @@ Public Class updater_main
 
     Private Sub WebClient1_DownloadProgressChanged(ByVal sender As Object, ByVal e As System.Net.DownloadProgressChangedEventArgs) Handles WebClient1.DownloadProgressChanged
         sw.Stop()
-        Label2.Text = "Downloadgeschwindigkeit: " & Math.Round(((e.BytesReceived - zm) / 1024) / (sw.ElapsedMilliseconds / 1000)) & " KB/s"
+        Label2.Text = "Downloadgeschwindigkeit: " & Math.Round(((e.BytesReceived - lastBytesReceived) / 1024) / (sw.ElapsedMilliseconds / 1000)) & " KB/s"
         ProgressBar1.Value = e.ProgressPercentage
-        zm = e.BytesReceived
+        lastBytesReceived = e.BytesReceived
         Label4.Text = "Update wird heruntergeladen ..."
         sw.Reset()
         sw.Start()

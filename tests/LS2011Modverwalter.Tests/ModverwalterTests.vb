@@ -148,7 +148,7 @@ Public Class ModverwalterTests
     Sub AusgewaehlteMods_LosDeletesOrUnchecksTheCheckedMods()
         Ablauf(Sub()
                    Dim m As main = Starte()
-                   m.AlleModsLöschenToolStripMenuItem.PerformClick()
+                   m.AlleModsMarkierenToolStripMenuItem.PerformClick()
                    Assert.Equal(3, m.ListView1.CheckedItems.Count)
                    m.AlleModsDemarkierenToolStripMenuItem.PerformClick()
                    Assert.Equal(0, m.ListView1.CheckedItems.Count)
