@@ -58,8 +58,7 @@ Public Class updater_main
 
         Dim fileReader As New XmlTextReader(Application.StartupPath & "\Informations.xml")
         fileReader.XmlResolver = Nothing
-        Dim readit As XmlReader = fileReader
-        With readit
+        With fileReader
             While .Read()
                 Select Case .NodeType
                     Case XmlNodeType.Element
